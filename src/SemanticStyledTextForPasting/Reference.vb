@@ -2,7 +2,7 @@ Namespace SemanticStyledTextForPasting
     
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0"),  _
-     System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://textservice.example")>  _
+     System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://textservices.example")>  _
     Public Class GetSemanticPasteOptionsRequestBody
         
         ''' <summary>
@@ -43,7 +43,7 @@ Namespace SemanticStyledTextForPasting
         ''' With IsWrapped false, this name and namespace must match the response element the
         ''' service sends, or Body cannot be bound.
         ''' </summary>
-        <System.ServiceModel.MessageBodyMemberAttribute(Name:="GetSemanticPasteOptionsResponse", [Namespace]:="http://textservice.example", Order:=0)>  _
+        <System.ServiceModel.MessageBodyMemberAttribute(Name:="GetSemanticPasteOptionsResponse", [Namespace]:="http://textservices.example", Order:=0)>  _
         Public Body As GetSemanticPasteOptionsResponseBody
         
         Public Sub New()
@@ -58,7 +58,7 @@ Namespace SemanticStyledTextForPasting
     
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0"),  _
-     System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://textservice.example")>  _
+     System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://textservices.example")>  _
     Public Class GetSemanticPasteOptionsResponseBody
         
         ''' <summary>
@@ -148,17 +148,17 @@ Namespace SemanticStyledTextForPasting
     End Class
     
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0"),  _
-     System.ServiceModel.ServiceContractAttribute([Namespace]:="http://textservice.example", ConfigurationName:="SemanticStyledTextForPasting.SemanticStyledTextForPastingSoap")>  _
+     System.ServiceModel.ServiceContractAttribute([Namespace]:="http://textservices.example", ConfigurationName:="SemanticStyledTextForPasting.SemanticStyledTextForPastingSoap")>  _
     Public Interface SemanticStyledTextForPastingSoap
         
-        <System.ServiceModel.OperationContractAttribute(Action:="http://textservice.example/HelloWorld", ReplyAction:="*")>  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://textservices.example/HelloWorld", ReplyAction:="*")>  _
         Function HelloWorld(ByVal request As SemanticStyledTextForPasting.HelloWorldRequest) As SemanticStyledTextForPasting.HelloWorldResponse
         
         ''' <summary>
         ''' The Action must match the SOAP action the service dispatches on. A ReplyAction of "*"
         ''' accepts a reply with any action.
         ''' </summary>
-        <System.ServiceModel.OperationContractAttribute(Action:="http://textservice.example/GetSemanticPasteOptions", ReplyAction:="*")>  _
+        <System.ServiceModel.OperationContractAttribute(Action:="http://textservices.example/GetSemanticPasteOptions", ReplyAction:="*")>  _
         Function GetSemanticPasteOptions(ByVal request As SemanticStyledTextForPasting.GetSemanticPasteOptionsRequest) As SemanticStyledTextForPasting.GetSemanticPasteOptionsResponse
     End Interface
 End Namespace

@@ -41,7 +41,7 @@ Public Class SemanticStyledTextForPasting
 #Region "Code for AutoCompleteArray1"
 
     <WebMethod()> _
-    Public Function GetSemanticPasteOptions(ByVal SemanticCommunityNo As Integer, ByVal SpeechCommunityNo As Integer, ByVal StartsWithText As String) As Array
+    Public Function GetSemanticPasteOptions(ByVal SemanticCommunityNo As Integer, ByVal SpeechCommunityNo As Integer, ByVal StartsWithText As String) As Object()
 
         Dim MyCommand10b As String = "Select * from SemanticPasteAutoComplete ( " & SemanticCommunityNo.ToString & ", " & SpeechCommunityNo.ToString & ", '" & StartsWithText & "' ) ;"
 

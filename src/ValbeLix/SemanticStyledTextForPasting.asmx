@@ -1,0 +1,1 @@
+<%@ WebService Language="VB" CodeBehind="SemanticStyledTextForPasting.asmx.vb" Class="AutoCompleteBindingProblem.ValbeLix.SemanticStyledTextForPasting" %>
