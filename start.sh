@@ -6,7 +6,7 @@
 set -e
 root="$(cd "$(dirname "$0")" && pwd)"
 port="${PORT:-8080}"
-fastcgi_port="${FASTCGI_PORT:-9000}"
+fastcgi_port=9000
 dotnet build "$root/src/AutoCompleteBindingProblem.vbproj" -nologo -v quiet
 run="$(mktemp -d)"
 trap 'kill $(jobs -p) 2>/dev/null; wait; rm -rf "$run"' EXIT
