@@ -29,9 +29,11 @@ Public Class WebApplicationTests
     End Sub
 
     <Fact>
-    Public Sub HelloWorldAnswersTheSoapClient()
+    Public Sub SoapClientReachesTheService()
         Dim Client As New SemanticStyledTextForPasting.SemanticStyledTextForPastingSoapClient(New BasicHttpBinding(), New EndpointAddress(BaseUrl & "SemanticStyledTextForPasting.asmx"))
         Assert.Equal("Text from 'Hello World'.", Client.HelloWorld())
+        ' The text must reach the service: unbound, it would match every option, which SOAP cannot carry.
+        Assert.Equal("", Client.GetSemanticPasteOptions(1, 1, "xyz"))
         Client.Close()
     End Sub
 

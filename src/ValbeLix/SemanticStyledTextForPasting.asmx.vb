@@ -65,8 +65,9 @@ Public Class SemanticStyledTextForPasting
 
         ' Both sides carry %, so this is a contains match, not a starts-with match. For example,
         ' "general" matches one row, "con" matches all three, and an empty string matches
-        ' everything. Single quotes are doubled so the filter expression stays well formed.
-        Dim ConstraintValue As String = "IdentifierTextPlain Like  '%" & Replace(StartsWithText, "'", "''") & "%'"
+        ' everything. Single quotes are doubled so the filter expression stays well formed, and
+        ' wildcards and opening brackets in the text are bracketed so they match themselves.
+        Dim ConstraintValue As String = "IdentifierTextPlain Like  '%" & Replace(Replace(Replace(Replace(StartsWithText, "'", "''"), "[", "[[]"), "%", "[%]"), "*", "[*]") & "%'"
         Dim ConstraintSort As String = "IdentifierTextPlain"
 
         Dim FoundRows() As DataRow = SemanticPasteOptionsTable.Select(ConstraintValue, ConstraintSort)
@@ -132,9 +133,10 @@ Public Class SemanticStyledTextForPasting
             Next
 
         Catch exp As Exception
-            MsgBox("Error Adding Columns to DataTable: " & exp.Message)
-            ' The first Finally is empty, so the reader must be closed here before returning.
+            ' The first Finally is empty, so the reader must be closed here, before the message box,
+            ' which throws where no one can see it.
             srReader.Close()
+            MsgBox("Error Adding Columns to DataTable: " & exp.Message)
             Return New DataTable("Empty")
         Finally
 
