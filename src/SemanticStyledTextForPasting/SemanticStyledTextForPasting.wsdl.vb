@@ -30,8 +30,7 @@ End Class
  System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0"), _
  System.Runtime.Serialization.DataContractAttribute()> _
 Public Class HelloWorldRequestBody
-    Inherits Object
-    
+
     Public Sub New()
         MyBase.New
     End Sub
@@ -59,9 +58,9 @@ Public Class HelloWorldResponse
 End Class
 
 <System.Diagnostics.DebuggerStepThroughAttribute(), _
- System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0")> _
-    <System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://textservices.example")> Public Class HelloWorldResponseBody
-    Inherits System.Object
+ System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0"), _
+ System.Runtime.Serialization.DataContractAttribute([Namespace]:="http://textservices.example")> _
+Public Class HelloWorldResponseBody
 
     ''' <summary>
     ''' When HelloWorldResult is Nothing, the element is left out of the message.
