@@ -153,7 +153,7 @@ Public Class SemanticStyledTextForPasting
                 myDataRow = myDataTable.NewRow
 
                 For i As Integer = 0 To Data.Length - 1
-                    myDataRow(i) = Data(i).ToString
+                    myDataRow(i) = Data(i)
                 Next
 
 
